@@ -1,0 +1,3 @@
+Public Class gmseNWResult
+	Public Text As String
+End Class
